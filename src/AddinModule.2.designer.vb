@@ -1,0 +1,4 @@
+Partial Class AddinModule
+	Inherits AddinExpress.MSO.ADXAddinModule
+	
+End Class
