@@ -196,7 +196,7 @@ Partial Class VirtualOfficeOutlookPropertyPage
             request.Method = "POST"
 
             ' Create and write post data
-            Dim byteArray As Byte() = Text.Encoding.UTF8.GetBytes(dataBuffer)
+            Dim byteArray As Byte() = System.Text.Encoding.UTF8.GetBytes(dataBuffer)
             request.ContentLength = byteArray.Length
             Dim objStream As System.IO.Stream = request.GetRequestStream()
             objStream.Write(byteArray, 0, byteArray.Length)
