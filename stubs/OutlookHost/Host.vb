@@ -55,6 +55,7 @@ Public Class Host
     ' Outlook's start: every add-in with LoadBehavior 3 is created by its ProgId, connected, and told that startup is complete.
     Public Sub Start()
         ProviderRedirect.Register()
+        ' Without COM, CreateObject finds a ProgId among the loaded assemblies: those beside the host.
         LoadAssemblies()
         For Each root In {Registry.CurrentUser, Registry.LocalMachine}
             Using key = root.OpenSubKey(AddinsKey)
