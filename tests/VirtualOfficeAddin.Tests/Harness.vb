@@ -59,6 +59,11 @@ Public Class Harness
         Return line.Trim().Split("."c)(0)
     End Function
 
+    ' What the provider's service printed, a trimmed line each.
+    Public Function ProviderLines() As String()
+        Return ProviderLog.ToString().Split(New String() {Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) l.Trim()).ToArray()
+    End Function
+
     Public Shared Function Occurrences(ByVal text As String, ByVal part As String) As Integer
         Return text.Split(New String() {part}, StringSplitOptions.None).Length - 1
     End Function

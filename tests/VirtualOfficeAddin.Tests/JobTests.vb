@@ -66,8 +66,7 @@ Public Class JobTests
             outlook.Run("select 2", "show", "click 1")
             Dim shown = outlook.Run("select 1", "open 2", "show")
             outlook.Run("click " & outlook.Number(shown, "Call Default Business or Home Phone Number"))
-            Assert.Equal({"Call from 5551234 to 555-0100", "Call from 5551234 to 555-0200", "Call from 5551234 to 555-0100", ""},
-                         outlook.ProviderLog.ToString().Split(New String() {Environment.NewLine}, StringSplitOptions.None))
+            Assert.Equal({"Call from 5551234 to 555-0100", "Call from 5551234 to 555-0200", "Call from 5551234 to 555-0100"}, outlook.ProviderLines())
         End Using
     End Sub
 
@@ -110,8 +109,7 @@ Public Class JobTests
             outlook.Run("click " & outlook.Number(shown, "Click-to-Call", "Inspector command bar"))
             outlook.Run("click " & outlook.Number(shown, "Home 2:  555-0102", "Inspector command bar"))
             outlook.Run("click " & outlook.Number(shown, "Car:  555-0103", "Ribbon tab"))
-            Assert.Equal({"Call from 5551234 to 555-0100", "Call from 5551234 to 555-0102", "Call from 5551234 to 555-0103", ""},
-                         outlook.ProviderLog.ToString().Split(New String() {Environment.NewLine}, StringSplitOptions.None))
+            Assert.Equal({"Call from 5551234 to 555-0100", "Call from 5551234 to 555-0102", "Call from 5551234 to 555-0103"}, outlook.ProviderLines())
         End Using
     End Sub
 
@@ -167,8 +165,8 @@ Public Class JobTests
             outlook.OptionsSteps.Enqueue(TurnUploadOn("5551234", "9"))
             outlook.Run("options")
             Assert.Equal({"Virtual Office Addin will now perform an initial upload of your existing contacts.", "Contact upload successfully completed."}, outlook.Messages)
-            Assert.Equal("Upload of 3 number(s), address book replaced; address book:|555-0100|Ann Lee|555-0109|Ann Lee|555-0201|Bob Roe|",
-                         String.Join("|", outlook.ProviderLog.ToString().Split(New String() {Environment.NewLine}, StringSplitOptions.None).Select(Function(l) l.Trim())))
+            Assert.Equal({"Upload of 3 number(s), address book replaced; address book:", "555-0100|Ann Lee", "555-0109|Ann Lee", "555-0201|Bob Roe"},
+                         outlook.ProviderLines())
             Assert.Equal(1, Harness.Setting("FirstContactUploadCompleted"))
             Assert.Equal(0, Harness.Setting("FullContactReloadNeeded"))
         End Using
