@@ -100,19 +100,19 @@ Partial Public Class AddinModule
     End Sub
 
     ' ***************************
-    ' (explorer) contacts ribbon
+    ' (inspector) contacts ribbon
     '
     Private Sub VoRibbonButton_Default_OnClick(ByVal sender As Object, ByVal control As IRibbonControl, ByVal pressed As Boolean) _
             Handles VoRibbonButton_Default.OnClick
         Try
-            If OutlookApp.ActiveExplorer.Selection.Count < 1 Then
+            If OutlookApp.ActiveInspector Is Nothing Then
                 Return
             End If
 
             Dim contact As Outlook.ContactItem
-            ' Only the first selected item is used; a non-contact item makes the cast throw and
-            ' the click ends silently.
-            contact = CType(OutlookApp.ActiveExplorer.Selection.Item(1), Outlook.ContactItem)
+            ' The ribbon is the contact inspector's, so the open item is used; a non-contact item
+            ' makes the cast throw and the click ends silently.
+            contact = CType(OutlookApp.ActiveInspector.CurrentItem, Outlook.ContactItem)
             ClickToCall(contact)
         Catch ex As Exception
 
@@ -124,7 +124,7 @@ Partial Public Class AddinModule
     '
     Private Sub AdxCommandBarButton2_Click(ByVal sender As System.Object) Handles VoInspectorCtcCommandBarButton.Click
         Try
-            If OutlookApp.ActiveExplorer.Selection.Count < 1 Then
+            If OutlookApp.ActiveInspector Is Nothing Then
                 Return
             End If
 
@@ -156,14 +156,15 @@ Partial Public Class AddinModule
             ' The settings are read from HKEY_CURRENT_USER, so each Windows user must enter their
             ' own phone and PIN.
             Dim regLocation As String = "HKEY_CURRENT_USER\Software\VirtualOffice\VirtualOfficeAddin"
-            ' DBNull.Value is the default for a missing value, so the check below can tell an
-            ' absent setting from one that is present.
+            ' DBNull.Value is the default for a missing value, and GetValue returns Nothing when the
+            ' key itself is missing, so the check below can tell an absent setting from one that is
+            ' present.
             Dim phoneNum As Object = My.Computer.Registry.GetValue(regLocation, "a", DBNull.Value)
             Dim pin As Object = My.Computer.Registry.GetValue(regLocation, "z", DBNull.Value)
 
             ' Both settings must be present before any request is sent; otherwise the user is told
             ' where to enter them and nothing is dialled.
-            If phoneNum Is DBNull.Value Or pin Is DBNull.Value Then
+            If phoneNum Is Nothing Or pin Is Nothing Or phoneNum Is DBNull.Value Or pin Is DBNull.Value Then
                 MsgBox("Please configure phone and password under 'Tools > Options > Virtual Office'")
                 Return
             End If
@@ -171,12 +172,13 @@ Partial Public Class AddinModule
             Dim CTC_SERVICE_KEY As String = "YOUR_CTC_SERVICE_KEY"
 
             ' With phone 5551234, PIN 9 and number 555-0100, the query ends
-            ' "a=5551234&z=9&c=555-0100"; the number is appended exactly as stored in the contact.
+            ' "a=5551234&z=9&c=555-0100"; each value is escaped, so a number such as "+1 555 0100"
+            ' reaches the service as stored in the contact.
             Dim reqUrl As String = "https://secure.callprovider.example/ctc.jsp?" & _
             "m=" & CTC_SERVICE_KEY & "&" & _
-            "a=" & CStr(phoneNum) & "&" & _
-            "z=" & CStr(pin) & "&" & _
-            "c=" & number
+            "a=" & Uri.EscapeDataString(CStr(phoneNum)) & "&" & _
+            "z=" & Uri.EscapeDataString(CStr(pin)) & "&" & _
+            "c=" & Uri.EscapeDataString(number)
 
             Dim req As System.Net.WebRequest = System.Net.WebRequest.Create(reqUrl)
             ' The request is synchronous, so the click handler waits here until the service

@@ -111,7 +111,7 @@ Public Class OutlookContactsEventsClass
                 z = CStr(zValue)
                 Try
                     rc = "YOUR_CONTACT_UPLOAD_KEY"
-                    Dim url As String = "https://secure.provider.example/contactupload.jsp?m=" & rc & "&a=" & a & "&z=" & z
+                    Dim url As String = "https://secure.provider.example/contactupload.jsp?m=" & rc & "&a=" & Uri.EscapeDataString(a) & "&z=" & Uri.EscapeDataString(z)
                     Dim myRequest As WebRequest = WebRequest.Create(url)
                     myRequest.Method = "POST"
                     Dim bytes As Byte() = Encoding.UTF8.GetBytes(csv)

@@ -83,7 +83,7 @@ Partial Class VirtualOfficeOutlookPropertyPage
 
         Dim fullContactReloadNeeded As Boolean = CBool(My.Computer.Registry.GetValue(keyPath, "FullContactReloadNeeded", 0))
 
-        If fullContactReloadNeeded And ContactsSyncCheckBox.Checked Then
+        If fullContactReloadNeeded And CBool(My.Computer.Registry.GetValue(keyPath, "ContactUpload", 0)) Then
             PerformFullContactReload()
         End If
 
@@ -92,10 +92,10 @@ Partial Class VirtualOfficeOutlookPropertyPage
     Private Sub PerformFullContactReload()
 
         ' check prerequisites
-        Dim localPhone As String = CType(My.Computer.Registry.GetValue(keyPath, "a", DBNull.Value), String)
-        Dim validCredentials As String = CType(My.Computer.Registry.GetValue(keyPath, "z", DBNull.Value), String)
+        Dim localPhone As String = CType(My.Computer.Registry.GetValue(keyPath, "a", ""), String)
+        Dim validCredentials As String = CType(My.Computer.Registry.GetValue(keyPath, "z", ""), String)
 
-        If localPhone Is DBNull.Value Or validCredentials Is DBNull.Value Then
+        If localPhone = "" Or validCredentials = "" Then
             MsgBox("Please configure phone number and password before performing a contact upload")
             Exit Sub
         End If
@@ -243,7 +243,7 @@ Partial Class VirtualOfficeOutlookPropertyPage
             MsgBox("Error uploading contacts: " & ex.Message)
         End Try
 
-        progressDialog.Hide()
+        progressDialog.Close()
 
 
     End Sub

@@ -21,7 +21,8 @@ Public Class Harness
     Private StepRunning As Boolean
 
     Public Sub New(Optional ByVal phone As String = "5551234", Optional ByVal pin As String = "9",
-                   Optional ByVal contactUpload As Integer = 0, Optional ByVal serviceUp As Boolean = True)
+                   Optional ByVal contactUpload As Integer = 0, Optional ByVal serviceUp As Boolean = True,
+                   Optional ByVal accountPin As String = "9")
         Registry.CurrentUser.DeleteSubKeyTree(SettingsKey, False)
         Using key = Registry.CurrentUser.CreateSubKey(SettingsKey)
             If phone IsNot Nothing Then key.SetValue("a", phone)
@@ -35,7 +36,7 @@ Public Class Harness
         free.Stop()
         Environment.SetEnvironmentVariable("PROVIDER_ADDRESS", "http://127.0.0.1:" & port)
         If serviceUp Then
-            Service = New ProviderService.Service("127.0.0.1", port, "5551234", "9", ProviderLog)
+            Service = New ProviderService.Service("127.0.0.1", port, "5551234", accountPin, ProviderLog)
             Service.Start()
         End If
         AddHandler Timer.Tick, AddressOf AnswerWindows

@@ -64,9 +64,7 @@ Public Class JobTests
             outlook.Run("add Ann Lee; Business=555-0100; Home=555-0101", "add Bob Roe; Home=555-0200; Mobile=555-0201")
             outlook.Run("select 1", "show", "click 1")
             outlook.Run("select 2", "show", "click 1")
-            Dim shown = outlook.Run("select 1", "open 2", "show")
-            outlook.Run("click " & outlook.Number(shown, "Call Default Business or Home Phone Number"))
-            Assert.Equal({"Call from 5551234 to 555-0100", "Call from 5551234 to 555-0200", "Call from 5551234 to 555-0100"}, outlook.ProviderLines())
+            Assert.Equal({"Call from 5551234 to 555-0100", "Call from 5551234 to 555-0200"}, outlook.ProviderLines())
         End Using
     End Sub
 
@@ -104,12 +102,15 @@ Public Class JobTests
     <Fact>
     Public Sub Job07_CallFromTheOpenContact()
         Using outlook As New Harness
-            outlook.Run("add Ann Lee; Business=555-0100; Home2=555-0102; Car=555-0103")
-            Dim shown = outlook.Run("select 1", "open 1", "show")
+            outlook.Run("add Ann Lee; Business=555-0100; Home2=555-0102; Car=555-0103", "add Bob Roe; Home=555-0200")
+            Dim shown = outlook.Run("open 1", "show")
             outlook.Run("click " & outlook.Number(shown, "Click-to-Call", "Inspector command bar"))
             outlook.Run("click " & outlook.Number(shown, "Home 2:  555-0102", "Inspector command bar"))
             outlook.Run("click " & outlook.Number(shown, "Car:  555-0103", "Ribbon tab"))
-            Assert.Equal({"Call from 5551234 to 555-0100", "Call from 5551234 to 555-0102", "Call from 5551234 to 555-0103"}, outlook.ProviderLines())
+            shown = outlook.Run("select 2", "open 1", "show")
+            outlook.Run("click " & outlook.Number(shown, "Call Default Business or Home Phone Number"))
+            Assert.Equal({"Call from 5551234 to 555-0100", "Call from 5551234 to 555-0102", "Call from 5551234 to 555-0103", "Call from 5551234 to 555-0100"},
+                         outlook.ProviderLines())
         End Using
     End Sub
 
@@ -127,6 +128,10 @@ Public Class JobTests
         Using outlook As New Harness(serviceUp:=False)
             outlook.Run("add Ann Lee; Business=555-0100", "select 1", "show", "click 1")
             Assert.StartsWith("Error calling '555-0100' : ", outlook.Messages.Single())
+        End Using
+        Using outlook As New Harness(pin:="p&ss+9", accountPin:="p&ss+9")
+            outlook.Run("add Ann Lee; Business=+1 555 0100", "select 1", "show", "click 1")
+            Assert.Equal({"Call from 5551234 to +1 555 0100"}, outlook.ProviderLines())
         End Using
     End Sub
 
@@ -195,6 +200,10 @@ Public Class JobTests
             outlook.Run("add Ann Lee; Business=555-0100", "edit 1; Mobile=555-0199")
             Assert.Equal(2, Harness.Occurrences(outlook.ProviderLog.ToString(), "555-0100|Ann Lee"))
             Assert.Contains("Upload of 2 number(s); address book:", outlook.ProviderLog.ToString())
+        End Using
+        Using outlook As New Harness(pin:="p&ss+9", accountPin:="p&ss+9", contactUpload:=1)
+            outlook.Run("add Ann Lee; Business=555-0100")
+            Assert.StartsWith("Upload of 1 number(s); address book:", outlook.ProviderLog.ToString())
         End Using
         Using outlook As New Harness(contactUpload:=0)
             outlook.Run("add Ann Lee; Business=555-0100", "edit 1; Mobile=555-0199")
