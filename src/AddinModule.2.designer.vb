@@ -1,4 +1,0 @@
-Partial Class AddinModule
-	Inherits AddinExpress.MSO.ADXAddinModule
-	
-End Class
