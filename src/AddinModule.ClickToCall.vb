@@ -82,7 +82,7 @@ Partial Public Class AddinModule
     ' ***************************
     ' (explorer) contacts command bar
     '
-    Private Sub AdxCommandBarButton1_Click(ByVal sender As System.Object) Handles VoExplorerCtcCommandBarButton.Click
+    Private Sub VoExplorerCtcCommandBarButton_Click(ByVal sender As System.Object) Handles VoExplorerCtcCommandBarButton.Click
         Try
             ' With nothing selected there is no contact to call.
             If OutlookApp.ActiveExplorer.Selection.Count < 1 Then
@@ -122,7 +122,7 @@ Partial Public Class AddinModule
     ' ***************************
     ' (inspector) contacts command bar
     '
-    Private Sub AdxCommandBarButton2_Click(ByVal sender As System.Object) Handles VoInspectorCtcCommandBarButton.Click
+    Private Sub VoInspectorCtcCommandBarButton_Click(ByVal sender As System.Object) Handles VoInspectorCtcCommandBarButton.Click
         Try
             If OutlookApp.ActiveInspector Is Nothing Then
                 Return
@@ -207,13 +207,13 @@ Partial Public Class AddinModule
     ' ***************************
     ' Explorer enable ClickToCall UI
     '
-    Private Sub adxOutlookEvents_ExplorerViewSwitch(ByVal sender As System.Object, ByVal explorer As Object) Handles VoOutlookEvents.ExplorerViewSwitch
+    Private Sub VoOutlookEvents_ExplorerViewSwitch(ByVal sender As System.Object, ByVal explorer As Object) Handles VoOutlookEvents.ExplorerViewSwitch
     End Sub
 
-    Private Sub adxOutlookEvents_ExplorerDeactivate(ByVal sender As System.Object, ByVal explorer As Object) Handles VoOutlookEvents.ExplorerDeactivate
+    Private Sub VoOutlookEvents_ExplorerDeactivate(ByVal sender As System.Object, ByVal explorer As Object) Handles VoOutlookEvents.ExplorerDeactivate
     End Sub
 
-    Private Sub adxOutlookEvents_ExplorerSelectionChange(ByVal sender As System.Object, ByVal explorer As Object) Handles VoOutlookEvents.ExplorerSelectionChange
+    Private Sub VoOutlookEvents_ExplorerSelectionChange(ByVal sender As System.Object, ByVal explorer As Object) Handles VoOutlookEvents.ExplorerSelectionChange
         ' special scenario when we enter an edit contact mode in Explorer
         ' the selection we can get changes then to the IPM.Contact.InlineEditor that has no properties
         ' and we just switch off the UI
@@ -266,14 +266,14 @@ Partial Public Class AddinModule
             End If
 
             Dim contact As Outlook.ContactItem = CType(item, Outlook.ContactItem)
-            populateInspectorClickToCallUi(contact)
+            PopulateInspectorClickToCallUi(contact)
         Catch ex As Exception
             ' Any failure while reading the item leaves the inspector UI disabled.
             DisableInspectorClickToCallUi()
         End Try
     End Sub
 
-    Private Sub populateInspectorClickToCallUi(ByVal contact As Outlook.ContactItem)
+    Private Sub PopulateInspectorClickToCallUi(ByVal contact As Outlook.ContactItem)
         ' This uses the same Business-or-Home rule as ClickToCall(contact), so the default button
         ' is enabled only when a click would actually dial.
         Dim ctcButtonEnable As Boolean = _

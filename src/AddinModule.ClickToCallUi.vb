@@ -18,7 +18,7 @@ Partial Public Class AddinModule
     ''' be Nothing since its fields are read directly. Each of the thirteen phone fields drives a
     ''' matching pair of buttons, one in each popup, and both are always shown or hidden together.
     ''' </summary>
-    Private Sub populateExplorerClickToCallUi(ByVal contact As Outlook.ContactItem) ' the contact for which we activate CTC functions
+    Private Sub PopulateExplorerClickToCallUi(ByVal contact As Outlook.ContactItem) ' the contact for which we activate CTC functions
         Dim toEnable As Boolean
         ' Only the business and home numbers decide whether the single call button is enabled. The
         ' other eleven fields play no part here, though they still get their own popup items
@@ -290,7 +290,7 @@ Partial Public Class AddinModule
 
     ''' <summary>
     ''' The Explorer counterpart: hides the context popup, disables the toolbar button and popup,
-    ''' and hides every number item in both. populateExplorerClickToCallUi undoes this. It shows the
+    ''' and hides every number item in both. PopulateExplorerClickToCallUi undoes this. It shows the
     ''' context popup again and shows only the items whose fields are set, so calling it after this
     ''' method leaves no stale items.
     ''' </summary>
