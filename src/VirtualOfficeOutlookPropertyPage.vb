@@ -7,7 +7,7 @@ Imports System.Windows.Forms.VisualStyles.VisualStyleElement
 
 Partial Class VirtualOfficeOutlookPropertyPage
 
-    Private TrackStatusChanges As Boolean
+    Private IgnoreStatusChanges As Boolean
     Private keyPath As String = "HKEY_CURRENT_USER\Software\VirtualOffice\VirtualOfficeAddin"
 
     Public Sub New()
@@ -15,21 +15,14 @@ Partial Class VirtualOfficeOutlookPropertyPage
     End Sub
 
     Private Sub VirtualOfficeOutlookPropertyPage_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        TrackStatusChanges = True
+        IgnoreStatusChanges = True
 
         Try
 
-            Dim readKey As Microsoft.Win32.RegistryKey
-            readKey = My.Computer.Registry.CurrentUser.CreateSubKey(keyPath)
-            readKey.Close()
+            My.Computer.Registry.CurrentUser.CreateSubKey(keyPath).Close()
 
-            Dim temp As String
-
-            temp = My.Computer.Registry.GetValue(keyPath, "a", "")
-            PhoneTextBox.Text = temp
-
-            temp = My.Computer.Registry.GetValue(keyPath, "z", "")
-            PassTextBox.Text = temp
+            PhoneTextBox.Text = My.Computer.Registry.GetValue(keyPath, "a", "")
+            PassTextBox.Text = My.Computer.Registry.GetValue(keyPath, "z", "")
 
             Dim contactUpload As Boolean
             contactUpload = My.Computer.Registry.GetValue(keyPath, "ContactUpload", 1)
@@ -54,14 +47,14 @@ Partial Class VirtualOfficeOutlookPropertyPage
         End Try
 
 
-        TrackStatusChanges = False
+        IgnoreStatusChanges = False
     End Sub
 
     Private Sub VirtualOfficeOutlookPropertyPage_Apply(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Apply
         My.Computer.Registry.SetValue(keyPath, "a", PhoneTextBox.Text.Trim)
         My.Computer.Registry.SetValue(keyPath, "z", PassTextBox.Text.Trim)
 
-        Dim contactUploadChecked3 As Boolean = CBool(My.Computer.Registry.GetValue(keyPath, "ContactUpload", 0))
+        Dim contactUploadWasOn As Boolean = CBool(My.Computer.Registry.GetValue(keyPath, "ContactUpload", 0))
 
         If ContactsSyncCheckBox.Checked Then
 
@@ -71,7 +64,7 @@ Partial Class VirtualOfficeOutlookPropertyPage
             Else
                 My.Computer.Registry.SetValue(keyPath, "ContactUpload", 1)
 
-                If Not contactUploadChecked3 Then
+                If Not contactUploadWasOn Then
                     My.Computer.Registry.SetValue(keyPath, "FullContactReloadNeeded", 1)
                 End If
 
@@ -93,9 +86,9 @@ Partial Class VirtualOfficeOutlookPropertyPage
 
         ' check prerequisites
         Dim localPhone As String = CType(My.Computer.Registry.GetValue(keyPath, "a", ""), String)
-        Dim validCredentials As String = CType(My.Computer.Registry.GetValue(keyPath, "z", ""), String)
+        Dim pin As String = CType(My.Computer.Registry.GetValue(keyPath, "z", ""), String)
 
-        If localPhone = "" Or validCredentials = "" Then
+        If localPhone = "" Or pin = "" Then
             MsgBox("Please configure phone number and password before performing a contact upload")
             Exit Sub
         End If
@@ -181,12 +174,12 @@ Partial Class VirtualOfficeOutlookPropertyPage
 
             ' Build URL
 
-            Dim address As String = "YOUR_SERVICE_KEY"
+            Dim serviceKey As String = "YOUR_SERVICE_KEY"
 
-            Dim uploadURL As String = "https://secure.voiceprovider.example/contactupload.jsp?m=" & address & "&a=" & Uri.EscapeDataString(If(localPhone, "")) & "&z=" & Uri.EscapeDataString(If(validCredentials, ""))
+            Dim uploadURL As String = "https://secure.voiceprovider.example/contactupload.jsp?m=" & serviceKey & "&a=" & Uri.EscapeDataString(localPhone) & "&z=" & Uri.EscapeDataString(pin)
 
             If Not firstContactUploadCompleted Then
-                uploadURL = uploadURL & "&add=" & "true"
+                uploadURL = uploadURL & "&add=true"
             End If
 
             '  Create command request
@@ -253,19 +246,19 @@ Partial Class VirtualOfficeOutlookPropertyPage
     End Sub
 
     Private Sub PhoneTextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PhoneTextBox.TextChanged
-        If Not TrackStatusChanges Then
+        If Not IgnoreStatusChanges Then
             OnStatusChange()
         End If
     End Sub
 
     Private Sub PassTextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PassTextBox.TextChanged
-        If Not TrackStatusChanges Then
+        If Not IgnoreStatusChanges Then
             OnStatusChange()
         End If
     End Sub
 
     Private Sub ContactsSyncCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContactsSyncCheckBox.CheckedChanged
-        If Not TrackStatusChanges Then
+        If Not IgnoreStatusChanges Then
             OnStatusChange()
         End If
     End Sub
