@@ -29,12 +29,12 @@ Public Class OutlookContactsEventsClass
     ''' </summary>
     Private Sub UpdateContact(ByVal Item As Object)
         Dim regpath As String
-        Dim a As String
+        Dim phone As String
         Dim c As Outlook.ContactItem
         Dim csv As String
-        Dim z As String
+        Dim pin As String
         Dim contactupload As Boolean
-        Dim rc As String
+        Dim uploadKey As String
         regpath = "HKEY_CURRENT_USER\Software\VirtualOffice\VirtualOfficeAddin"
         ' If the value is missing, the default 0 gives False. If the key itself is missing,
         ' GetValue returns Nothing, which CBool also treats as False.
@@ -100,18 +100,18 @@ Public Class OutlookContactsEventsClass
             If c.OtherFaxNumber <> "" Then
                 csv = csv & c.OtherFaxNumber & "|" & c.FullName & vbCrLf
             End If
-            Dim aValue As Object = My.Computer.Registry.GetValue(regpath, "a", System.DBNull.Value)
-            Dim zValue As Object = My.Computer.Registry.GetValue(regpath, "z", System.DBNull.Value)
+            Dim phoneValue As Object = My.Computer.Registry.GetValue(regpath, "a", System.DBNull.Value)
+            Dim pinValue As Object = My.Computer.Registry.GetValue(regpath, "z", System.DBNull.Value)
             ' This check runs on every add or change, so the prompt appears each time until both
             ' values are set.
-            If aValue Is System.DBNull.Value Or zValue Is System.DBNull.Value Then
+            If phoneValue Is System.DBNull.Value Or pinValue Is System.DBNull.Value Then
                 MsgBox("Please configure phone and password under 'Tools > Options > Virtual Office'")
             Else
-                a = CStr(aValue)
-                z = CStr(zValue)
+                phone = CStr(phoneValue)
+                pin = CStr(pinValue)
                 Try
-                    rc = "YOUR_CONTACT_UPLOAD_KEY"
-                    Dim url As String = "https://secure.provider.example/contactupload.jsp?m=" & rc & "&a=" & Uri.EscapeDataString(a) & "&z=" & Uri.EscapeDataString(z)
+                    uploadKey = "YOUR_CONTACT_UPLOAD_KEY"
+                    Dim url As String = "https://secure.provider.example/contactupload.jsp?m=" & uploadKey & "&a=" & Uri.EscapeDataString(phone) & "&z=" & Uri.EscapeDataString(pin)
                     Dim myRequest As WebRequest = WebRequest.Create(url)
                     myRequest.Method = "POST"
                     Dim bytes As Byte() = Encoding.UTF8.GetBytes(csv)
