@@ -104,19 +104,9 @@ Partial Public Class AddinModule
     '
     Private Sub VoRibbonButton_Default_OnClick(ByVal sender As Object, ByVal control As IRibbonControl, ByVal pressed As Boolean) _
             Handles VoRibbonButton_Default.OnClick
-        Try
-            If OutlookApp.ActiveInspector Is Nothing Then
-                Return
-            End If
-
-            Dim contact As Outlook.ContactItem
-            ' The ribbon is the contact inspector's, so the open item is used; a non-contact item
-            ' makes the cast throw and the click ends silently.
-            contact = CType(OutlookApp.ActiveInspector.CurrentItem, Outlook.ContactItem)
-            ClickToCall(contact)
-        Catch ex As Exception
-
-        End Try
+        ' The ribbon is the contact inspector's, so it calls the open item as the inspector's
+        ' command bar button does.
+        VoInspectorCtcCommandBarButton_Click(sender)
     End Sub
 
     ' ***************************
